@@ -302,8 +302,10 @@ lbl_ExitFunction:
             System.Threading.Thread.Sleep(500)
             System.Windows.Forms.Application.DoEvents()
 
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objWSHShortcut)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objWSHShell)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objWSHShell) Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(objWSHShortcut)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(objWSHShell)
+            End If
         Catch ex As Exception
             Dim strMSG As String
             strMSG = "ショートカットの作成に失敗しました。" & vbNewLine & vbNewLine & ex.Message
