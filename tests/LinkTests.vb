@@ -4,6 +4,7 @@ Public Class LinkTests
     <Fact>
     Public Sub StartupLinksCreateAndRemoveTheShortcut()
         Dim strShortcut As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Startup), "スタートアップ遅延起動プログラム.lnk")
+        IO.File.Delete(strShortcut)
         RunMain({},
             Sub() Click(Dialog.LNK_STARTUP),
             Answer("スタートアップに本プログラムのショートカットを作成します。", DialogResult.Yes),
