@@ -59,7 +59,7 @@ Friend Module modMain
     ''' /START: each used slot waits its own Seconds, then its file is started, slot ① to ③. A file
     ''' that fails to start is logged and the next slot goes on.
     ''' </summary>
-    Friend Sub GP_StartUp()
+    Private Sub GP_StartUp()
         GP_WriteLog("開始")
         For nCt As Integer = 0 To 2
             If g_tblParam(nCt).Use = True Then
