@@ -1,8 +1,9 @@
 ''' <summary>
 ''' Runs the program's Sub Main while a WinForms timer posts the steps to the top form one per
 ''' tick, so a step can answer a modal box that the step before it opened, and each step comes
-''' after the double-click time; the first waits until the dialog is shown. A failed step ends the run: the open forms are then answered Yes
-''' one per tick, and the failure is thrown when Main returns, as is a step left over.
+''' after the double-click time; the first waits until the dialog is shown. A failed step ends the
+''' run: the open forms are then answered Yes one per tick, and the failure is thrown when Main
+''' returns, as is a step left over.
 ''' </summary>
 Friend Module DialogDriver
     Friend Sub RunMain(strArgs() As String, ParamArray objSteps() As Action)
