@@ -8,7 +8,7 @@ Public Class LinkTests
         RunMain({},
             Sub() Click(Dialog.LNK_STARTUP),
             Answer("スタートアップに本プログラムのショートカットを作成します。", DialogResult.Yes),
-            Sub() Return,
+            Sub() Return, ' FP_MakeShortcut sleeps and calls DoEvents before it refreshes the links
             Sub()
                 Dim strLines() As String = IO.File.ReadAllLines(strShortcut)
                 Assert.Contains("TargetPath=" & Application.ExecutablePath, strLines)
