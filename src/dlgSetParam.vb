@@ -278,8 +278,8 @@ lbl_ExitFunction:
     ''' </summary>
     Friend Function FP_MakeShortcut(strShortcutPath As String, Optional strOption As String = "", Optional intWindowState As Integer = 1) As Boolean
         Dim strAppFile As String = System.Windows.Forms.Application.ExecutablePath
-        Dim objWSHShell As IWshRuntimeLibrary.WshShell
-        Dim objWSHShortcut As IWshRuntimeLibrary.IWshShortcut
+        Dim objWSHShell As IWshRuntimeLibrary.WshShell = Nothing
+        Dim objWSHShortcut As IWshRuntimeLibrary.IWshShortcut = Nothing
         Try
             'ショートカットがある場合は削除
             If FP_DeleteShortcut(strShortcutPath) = False Then
@@ -301,16 +301,16 @@ lbl_ExitFunction:
             objWSHShortcut.Save()
             System.Threading.Thread.Sleep(500)
             System.Windows.Forms.Application.DoEvents()
-
-            If System.Runtime.InteropServices.Marshal.IsComObject(objWSHShell) Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(objWSHShortcut)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(objWSHShell)
-            End If
         Catch ex As Exception
             Dim strMSG As String
             strMSG = "ショートカットの作成に失敗しました。" & vbNewLine & vbNewLine & ex.Message
             MessageBox.Show(Me, strMSG, "スタートアップ遅延起動プログラム", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            If objWSHShell IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(objWSHShell) Then
+                If objWSHShortcut IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objWSHShortcut)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(objWSHShell)
+            End If
         End Try
         Call GP_ShowStartUpMenu()
         Return True
