@@ -242,26 +242,26 @@ lbl_ExitFunction:
     End Sub
 
     Private Sub GP_MakeStartUpShortCut(Optional blnDelete As Boolean = False)
-        Dim strSortcutPath As String = FP_GetSortcutPath()
+        Dim strShortcutPath As String = FP_GetShortcutPath()
         Dim strMSG As String = String.Empty
 
         ' Existence is tested before blnDelete. So the delete link offers to create the shortcut
         ' when the file is already gone, and the create link only reports "already registered"
         ' when the file exists.
-        If System.IO.File.Exists(strSortcutPath) = False Then
+        If System.IO.File.Exists(strShortcutPath) = False Then
             strMSG = "スタートアップに本プログラムのショートカットを作成します。" & vbNewLine
             strMSG &= "次回からWindowsのログイン時に自動起動されます。" & vbNewLine & vbNewLine
             strMSG &= "よろしいですね？"
             If MessageBox2.DialogShow(Me, strMSG, "スタートアップ遅延起動プログラム", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                 ' The shortcut starts this executable with the /START argument.
-                FP_MakeShortcut(strSortcutPath, "/START", 1)
+                FP_MakeShortcut(strShortcutPath, "/START", 1)
             End If
         ElseIf blnDelete = True Then
             strMSG = "スタートアップから本プログラムのショートカットを削除します。" & vbNewLine
             strMSG &= "次回からWindowsのログイン時に自動起動されなくなります。" & vbNewLine & vbNewLine
             strMSG &= "よろしいですね？"
             If MessageBox2.DialogShow(Me, strMSG, "スタートアップ遅延起動プログラム", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                If FP_DeleteShortcut(strSortcutPath) = True Then
+                If FP_DeleteShortcut(strShortcutPath) = True Then
                     Call GP_ShowStartUpMenu()
                 End If
             End If
@@ -334,8 +334,8 @@ lbl_ExitFunction:
     ''' moment.
     ''' </summary>
     Private Sub GP_ShowStartUpMenu()
-        Dim strSortcutPath As String = FP_GetSortcutPath()
-        Dim blnEnabled As Boolean = System.IO.File.Exists(strSortcutPath)
+        Dim strShortcutPath As String = FP_GetShortcutPath()
+        Dim blnEnabled As Boolean = System.IO.File.Exists(strShortcutPath)
         LNK_STARTUP.Visible = (blnEnabled = False)
         LNK_STARTDEL.Visible = blnEnabled
         If blnEnabled = True Then
@@ -349,7 +349,7 @@ lbl_ExitFunction:
     ''' This per-user Startup folder and this fixed name are the only way registration is detected.
     ''' A shortcut under any other name is not seen.
     ''' </summary>
-    Private Function FP_GetSortcutPath() As String
+    Private Function FP_GetShortcutPath() As String
         Return System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup), _
                                       "スタートアップ遅延起動プログラム.lnk")
     End Function
