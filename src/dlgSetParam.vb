@@ -235,10 +235,10 @@ lbl_ExitFunction:
     End Sub
 
     Private Sub GP_CheckedChanged(ByRef objCheckBox As CheckBox, ByRef objTextBox As TXT_FILENAME, _
-                                  ByRef objNumericUpDown As NumericUpDown, ByRef objBotton As Button)
+                                  ByRef objNumericUpDown As NumericUpDown, ByRef objButton As Button)
         objTextBox.Enabled = objCheckBox.Checked
         objNumericUpDown.Enabled = objCheckBox.Checked
-        objBotton.Enabled = objCheckBox.Checked
+        objButton.Enabled = objCheckBox.Checked
     End Sub
 
     Private Sub GP_MakeStartUpShortCut(Optional blnDelete As Boolean = False)
