@@ -351,7 +351,7 @@ lbl_ExitFunction:
     ''' </summary>
     Private Function FP_GetShortcutPath() As String
         Return System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup), _
-                                      "スタートアップ遅延起動プログラム.lnk")
+                                      "スタートアップ遅延起動プログラム" & g_cnsExtLnk)
     End Function
 
     Private Function FP_GET_AppPath() As String
